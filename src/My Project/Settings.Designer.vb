@@ -56,6 +56,15 @@ Namespace My
                 Me("licence") = Value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("https://licensing.example/api/")>
+        Public ReadOnly Property urlLicence() As String
+            Get
+                Return CType(Me("urlLicence"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

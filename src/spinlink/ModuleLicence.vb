@@ -95,14 +95,14 @@ Public Module ModuleLicence
             ServicePointManager.SecurityProtocol = SecurityProtocolType.Tls12 Or SecurityProtocolType.Tls13
             Using client As New WebClient()
                 Dim data As New NameValueCollection()
-                data("first_name") = nom.Trim()
-                data("last_name") = prenom.Trim()
+                data("first_name") = prenom.Trim()
+                data("last_name") = nom.Trim()
                 data("email") = email.Trim()
                 data("cpu_id") = hardwareId.Trim()
                 data("app_name") = appName.Trim().ToLower()
 
                 ' On Met-à-jour l'url du site pour la prod
-                Dim responseBytes = client.UploadValues("https://licensing.example/api/ask-license", "POST", data)
+                Dim responseBytes = client.UploadValues(My.Settings.urlLicence & "ask-license", "POST", data)
                 Dim responseJson = System.Text.Encoding.UTF8.GetString(responseBytes)
 
                 Dim response As Newtonsoft.Json.Linq.JObject = Newtonsoft.Json.Linq.JObject.Parse(responseJson)
@@ -149,16 +149,16 @@ Public Module ModuleLicence
                 Dim param As New NameValueCollection()
                 param.Add("license_key", licence)
                 param.Add("app_name", appName)
-                Dim responseFromUrl As Byte() = webClient.UploadValues("https://licensing.example/api/check-license", "POST", param)
+                Dim responseFromUrl As Byte() = webClient.UploadValues(My.Settings.urlLicence & "check-license", "POST", param)
                 Dim response As Newtonsoft.Json.Linq.JObject = CType(Newtonsoft.Json.JsonConvert.DeserializeObject(System.Text.Encoding.UTF8.GetString(responseFromUrl)), Newtonsoft.Json.Linq.JObject)
                 ' A reply without "Status" throws here, and the Catch reports it as a verification
                 ' error.
                 If response("Status").ToString() = "success" Then
                     Dim isValid As Boolean = CBool(response("is_valid"))
                     If isValid = True Then
-                        Return False
-                    Else
                         Return True
+                    Else
+                        Return False
                     End If
                 Else
                     MessageBox.Show("Licence invalide : " & Environment.NewLine & response("message").ToString(), "Erreur License", MessageBoxButtons.OK, MessageBoxIcon.Warning)
