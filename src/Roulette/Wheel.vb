@@ -15,11 +15,10 @@ Module Wheel
     ''' Values outside 0 to 36 keep the previous row, and the initial {-1} is skipped by the num
     ''' &gt;= 0 test.
     ''' </summary>
-    Sub LoadRow(mecanick As Integer)
+    Sub LoadRow(numero As Integer)
         ' Selon le numero tiré, le numéro adaptée apparaitra 4Fois dans le tableau
 
-        Dim NumToPick = mecanick
-        Select Case NumToPick
+        Select Case numero
 
 
             Case 0
